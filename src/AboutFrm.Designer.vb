@@ -1,4 +1,5 @@
-Friend Class AboutFrm
+Partial Friend Class AboutFrm
+    Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
 Public Sub New()
 	MyBase.New()

@@ -1,4 +1,4 @@
-Friend Class AboutFrm
+Partial Friend Class AboutFrm
 
    Private Sub butHelp_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
        On Error Resume Next

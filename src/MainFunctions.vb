@@ -19,6 +19,41 @@ Module MainFunctions
     Public BufferF() As Byte = New Byte(BufferSize - 1) {}
     Public BufferR() As Byte = New Byte(BufferSize - 1) {}
 
+    ' The Windows folder, set at Load; SearchForFiles and MatchSpec keep its files out of a search.
+    Public WinDir As String
+
+    ' The search state that BeginSearch sets and every recursive SearchForFiles call reads.
+    Public Structure FILE_PARAMS
+        Dim sFileRoot As String
+        Dim sFileNameExt As String
+        Dim bRecurse As Boolean
+        Dim nCount As Integer
+        Dim nSearched As Integer
+    End Structure
+    Public fp As FILE_PARAMS
+
+    <System.Runtime.InteropServices.StructLayout(System.Runtime.InteropServices.LayoutKind.Sequential, CharSet:=System.Runtime.InteropServices.CharSet.Ansi)> _
+    Public Structure WIN32_FIND_DATA_LOCAL
+        Dim dwFileAttributes As Integer
+        Dim ftCreationTime As System.Runtime.InteropServices.ComTypes.FILETIME
+        Dim ftLastAccessTime As System.Runtime.InteropServices.ComTypes.FILETIME
+        Dim ftLastWriteTime As System.Runtime.InteropServices.ComTypes.FILETIME
+        Dim nFileSizeHigh As Integer
+        Dim nFileSizeLow As Integer
+        Dim dwReserved0 As Integer
+        Dim dwReserved1 As Integer
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=260)> Dim cFileName As String
+        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=14)> Dim cAlternate As String
+    End Structure
+
+    Public Const SHERB_NOCONFIRMATION As Integer = &H1
+    Public Const SHERB_NOPROGRESSUI As Integer = &H2
+    Public Const SHERB_NOSOUND As Integer = &H4
+
+    ' The VB6 colour constants (OLE values) that ColorTranslator.FromOle takes.
+    Public Const vbBlue As Integer = &HFF0000
+    Public Const vbRed As Integer = &HFF
+
     Public Function CVIcon(ByVal cBitmap As Bitmap) As Icon
         'Converts the passed bitmap into an icon:
         '
