@@ -6,7 +6,7 @@ Partial Friend Class AboutFrm
        On Error GoTo 0
    End Sub
 
-   Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+   Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
        Me.Close()
    End Sub
 

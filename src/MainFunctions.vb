@@ -666,8 +666,8 @@ Error_Handler:
 
     Public Function INIRead(ByRef Section As String, ByRef Key As String, Optional ByRef sDefault As String = "") As String
         ' Each Section becomes a subkey under HKEY_CURRENT_USER\Software\Incinerator. sDefault
-        ' is returned only when GetValue yields Nothing.
-        Dim result As String = CType(Registry.GetValue("HKEY_CURRENT_USER\Software\Incinerator\" & Section, Key, ""), String)
+        ' is returned only when GetValue yields Nothing: no value stored, or no key.
+        Dim result As String = CType(Registry.GetValue("HKEY_CURRENT_USER\Software\Incinerator\" & Section, Key, Nothing), String)
 
         If result Is Nothing Then
             INIRead = sDefault

@@ -201,7 +201,7 @@ Partial Friend Class ShredderFrm
     Private Sub StatInfoPanel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub picEnabled_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub picEnabled_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picEnabled.Click
 
         If EnableToolStripMenuItem.Checked = False Then
             chkEnabled.Checked = True
@@ -889,7 +889,6 @@ ErrH:
 
     Private Sub ShutdownMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShutdownMenuItem.Click
         Close()
-        End
     End Sub
 
     Private Sub ShredFreeSpaceMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShredFreeSpaceMenuItem.Click
@@ -1130,7 +1129,6 @@ ErrH:
 
     Private Sub ShutdownToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShutdownToolStripMenuItem.Click
         Me.Close()
-        End
     End Sub
 
 

@@ -37,7 +37,7 @@ Friend Class SplashFrm
 	
 	
 	
-	Private Sub lblCopyright_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lblCopyright_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblCopyright.Click
 		SplashDone()
 	End Sub
 	
@@ -45,7 +45,7 @@ Friend Class SplashFrm
 	
 	
 	
-	Private Sub lblLicenseTo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lblLicenseTo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblLicenseTo.Click
 		SplashDone()
 	End Sub
 	
@@ -60,7 +60,7 @@ Friend Class SplashFrm
 	
 	
 	
-	Private Sub lblVersion_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lblVersion_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblVersion.Click
         SplashDone()
 	End Sub
 	

@@ -13,7 +13,10 @@ Module WinVersion
     End Enum
 
     Function GetWindowsVersion() As WindowsVer
-        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' Mono on Linux, where stubs/ stands in for the Windows parts, runs as on XP.
+            Return WindowsVer.WIN_XP
+        ElseIf Environment.OSVersion.Platform <> PlatformID.Win32NT Then
             Return WindowsVer.WIN_UNSUPPORTED
         ElseIf Environment.OSVersion.Version.Major = 5 Then
             If Environment.OSVersion.Version.Minor = 0 Then

@@ -9,6 +9,25 @@ Module WinAPI
     Private ReadOnly Searches As New Dictionary(Of Integer, Queue(Of String))
     Private NextSearch As Integer = 1
 
+    Sub New()
+        ' Mono writes registry values to disk only on a 3-second timer, and End comes sooner after
+        ' SaveSettings; Windows writes them at once. Flush the program's keys when the process ends.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf FlushRegistry
+    End Sub
+
+    Private Sub FlushRegistry(ByVal sender As Object, ByVal e As EventArgs)
+        FlushKey(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\" & My.Application.Info.ProductName))
+    End Sub
+
+    Private Sub FlushKey(ByVal key As Microsoft.Win32.RegistryKey)
+        If key Is Nothing Then Return
+        For Each sName As String In key.GetSubKeyNames()
+            FlushKey(key.OpenSubKey(sName))
+        Next
+        key.Flush()
+        key.Close()
+    End Sub
+
     Public Function GetTickCount() As Integer
         Return Environment.TickCount
     End Function
@@ -62,6 +81,9 @@ Module WinAPI
                     entry.Attributes = FileAttributes.Normal
                     If TypeOf entry Is DirectoryInfo Then
                         CType(entry, DirectoryInfo).Delete(True)
+                    ElseIf String.Equals(entry.Name, "INFO2", StringComparison.OrdinalIgnoreCase) Then
+                        ' As on Windows, the emptied bin keeps its (now empty) index file.
+                        File.WriteAllBytes(entry.FullName, New Byte() {})
                     Else
                         entry.Delete()
                     End If

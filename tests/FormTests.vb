@@ -1,0 +1,21 @@
+Imports Incinerator
+
+Public Class FormTests
+    <Fact>
+    Public Sub EveryFormIsBuiltWithItsResources()
+        Using frm As New ShredderFrm()
+            Assert.Equal(6, frm.imgBins.Images.Count)
+            Assert.Equal(10, frm.imgMisc.Images.Count)
+            Assert.NotNull(frm.Icon)
+        End Using
+        Using frm As New ShredFreeFrm()
+            Assert.NotNull(frm.Image1.Image)
+        End Using
+        Using frm As New SplashFrm()
+            Assert.NotNull(frm.BackgroundImage)
+        End Using
+        Using frm As New AboutFrm()
+            Assert.NotNull(frm.BackgroundImage)
+        End Using
+    End Sub
+End Class
