@@ -180,6 +180,7 @@ error_handler:
                         System.Windows.Forms.Application.DoEvents()
                         fs.Write(BufferR, 0, BufferSize)
                     Next
+                    fs.Position = 0
                 Next
             Else
                 ' Single-pass mode writes only BufferR once, so one pass is 100 percent of the

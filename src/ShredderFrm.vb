@@ -136,7 +136,8 @@ Partial Friend Class ShredderFrm
 	Private Sub lstDrives_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstDrives.SelectedIndexChanged
 	End Sub
 	
-	Private Sub chkEnabled_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkEnabled.CheckStateChanged
+	' CheckedChanged rather than CheckStateChanged: Mono raises only CheckedChanged when code sets Checked.
+	Private Sub chkEnabled_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkEnabled.CheckedChanged
 
         ' Designer code sets chkEnabled.Checked before the list view exists, which raises this
         ' event. The early exit keeps that first call from touching the list.
@@ -171,7 +172,7 @@ Partial Friend Class ShredderFrm
 
     End Sub
 	
-	Private Sub chkFilter_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkFilter.CheckStateChanged
+	Private Sub chkFilter_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkFilter.CheckedChanged
 		SetUpUI()
 		ForceScan = True
 	End Sub
