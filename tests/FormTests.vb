@@ -18,4 +18,13 @@ Public Class FormTests
             Assert.NotNull(frm.BackgroundImage)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TheControlsGetTheirToolTips()
+        Using frm As ShredderFrm = NewForm()
+            ToolTips.SetToolTips(frm)
+            Assert.StartsWith("When this option is checked", frm.ToolTip1.GetToolTip(frm.chkEnabled))
+            Assert.Equal("Current activity and status.", frm.StatInfoPanel.ToolTipText)
+        End Using
+    End Sub
 End Class
