@@ -112,7 +112,8 @@ Module WinAPI
     End Function
 
     Private Function ReadLines(ByVal lpFileName As String) As List(Of String)
-        If File.Exists(LocalPath(lpFileName)) Then Return New List(Of String)(File.ReadAllLines(LocalPath(lpFileName)))
+        Dim sFile As String = LocalPath(lpFileName)
+        If File.Exists(sFile) Then Return New List(Of String)(File.ReadAllLines(sFile))
         Return New List(Of String)
     End Function
 

@@ -76,7 +76,7 @@ Public Class JobTests
         End Using
     End Sub
 
-    Private Shared Function ShreddedTo(ByVal sFile As String) As Byte()
+    Private Shared Function RandomPattern() As Byte()
         Dim expected(3 * MainFunctions.BufferSize - 1) As Byte
         For i As Integer = 0 To 2
             Array.Copy(MainFunctions.BufferR, 0, expected, i * MainFunctions.BufferSize, MainFunctions.BufferSize)
@@ -91,13 +91,13 @@ Public Class JobTests
             File.WriteAllBytes(sFile, New Byte(69999) {})
             frm.optSecurity0.Checked = True
             MainFunctions.ShredFile(sFile, False, frm)
-            Assert.Equal(ShreddedTo(sFile), File.ReadAllBytes(sFile))
+            Assert.Equal(RandomPattern(), File.ReadAllBytes(sFile))
 
             File.WriteAllBytes(sFile, New Byte(69999) {})
             frm.optSecurity1.Checked = True
             frm.NSAUpDown.Value = 2
             MainFunctions.ShredFile(sFile, False, frm)
-            Assert.Equal(ShreddedTo(sFile), File.ReadAllBytes(sFile))
+            Assert.Equal(RandomPattern(), File.ReadAllBytes(sFile))
             Assert.Equal(100, frm.StatPanelProgress.Value)
         End Using
     End Sub
