@@ -809,11 +809,12 @@ Public Class Info2File
             Exit Function '=False
         End If
 
-        ' FreeFile gives an unused file number. The file is opened and closed at once, so only
-        ' a failed open, which raises to the caller, has an effect.
+        ' FreeFile gives an unused file number. The file is opened and closed at once, so the
+        ' result says only that it could be opened; a failed open raises to the caller.
         _MyFileNum = FreeFile()
         FileOpen(_MyFileNum, s_Info2File, OpenMode.Binary, OpenAccess.ReadWrite, OpenShare.Default, RecSize)
         FileClose(_MyFileNum)
+        Open = True
 
     End Function
 

@@ -712,9 +712,9 @@ ErrSub:
             nTmp = 0
         End If
 
-        nVal = Registry.GetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Explorer\BitBucket", "NukeOnDelete", 0)
+        nVal = Registry.GetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Explorer\BitBucket", "UseGlobalSettings", 0)
         If nVal Then ' It's working
-            If bVistaOS Then
+            If Not bVistaOS Then
                 Registry.SetValue("HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\Explorer\BitBucket", "UseGlobalSettings", nTmp, RegistryValueKind.DWord)
             Else
                 bForce = True
@@ -724,8 +724,8 @@ ErrSub:
         ' bRCBinMsgFired limits this message to once per run, even though the status timer calls
         ' this method repeatedly.
         If bForce And (Not bRCBinMsgFired) Then
-            MsgBox("Incinerator has determined that some Recycle Bin options have not been set correctly." & vbNewLine & vbNewLine & "Please ensure that the ""Do Not Move Files to the Recycle Bin"" option is NOT selected." & vbNewLine & "If you have multiple drives that use the recycle bin, ensure that the ""Use One Setting For All Drives"" option is selected." & vbNewLine & vbNewLine & "Any files that bypass the Recycle Bin when deleted will not be processed by Incinerator.", MsgBoxStyle.Information)
             bRCBinMsgFired = True
+            MsgBox("Incinerator has determined that some Recycle Bin options have not been set correctly." & vbNewLine & vbNewLine & "Please ensure that the ""Do Not Move Files to the Recycle Bin"" option is NOT selected." & vbNewLine & "If you have multiple drives that use the recycle bin, ensure that the ""Use One Setting For All Drives"" option is selected." & vbNewLine & vbNewLine & "Any files that bypass the Recycle Bin when deleted will not be processed by Incinerator.", MsgBoxStyle.Information)
         End If
 
         On Error GoTo 0

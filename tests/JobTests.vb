@@ -182,12 +182,24 @@ Public Class JobTests
             Assert.Equal(520, frm.Height)
             Raise(frm, "ShowAdvancedMenuItem_Click")
             Assert.Equal(330, frm.Height)
+
+            ' Apply writes the bin options that the check boxes hold. The open key keeps Mono's reads current.
+            Using bin As RegistryKey = Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Explorer\BitBucket")
+                bin.SetValue("NukeOnDelete", 0)
+                bin.SetValue("UseGlobalSettings", 1)
+                frm.chkGlobal.Checked = False
+                Raise(frm, "cmdApply_Click")
+                Assert.Equal(0, bin.GetValue("UseGlobalSettings"))
+            End Using
         End Using
     End Sub
 
     <Fact>
     Public Sub PublicCallsGiveTheirDocumentedResults()
-        Assert.False(New Info2File().Open(NewFolder()))
+        Dim sBin As String = NewFolder()
+        Assert.False(New Info2File().Open(sBin))
+        File.WriteAllBytes(sBin & "INFO2", New Byte(19) {})
+        Assert.True(New Info2File().Open(sBin))
         Dim sDrive As String = "c"
         Assert.Equal(0D, MainFunctions.GetDiskBytesAvailable(sDrive))
         Assert.Equal("c:\", sDrive)
