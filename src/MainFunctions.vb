@@ -363,11 +363,12 @@ Error_Handler:
 
         On Error GoTo Error_Handler
 
-        Dim DocumentsDirectory As String
+        Dim AppDirectory As String
         Dim IniFilePath As String
+        Dim DriveLetters As String
 
-        DocumentsDirectory = My.Application.Info.DirectoryPath
-        IniFilePath = QualifyPath(DocumentsDirectory) & My.Application.Info.ProductName & ".INI"
+        AppDirectory = My.Application.Info.DirectoryPath
+        IniFilePath = QualifyPath(AppDirectory) & My.Application.Info.ProductName & ".INI"
 
         If (Dir(IniFilePath, FileAttribute.Normal) <> "") Then
         End If
@@ -445,7 +446,7 @@ Error_Handler:
         End If
 
         'Create drive list
-        DocumentsDirectory = ""
+        DriveLetters = ""
         For i = 0 To (frm.lstDrives.Items.Count - 1)
             If (frm.lstDrives.Items(i).Checked) Then
                 tmpSection = "Drives"
@@ -458,15 +459,14 @@ Error_Handler:
                 tmpData = "Off"
                 INIWrite(tmpSection, tmpKey, tmpData)
             End If
-            ' DocumentsDirectory is reused here to collect the first letter of each listed
-            ' drive. "C:\" and "D:\" give "CD".
-            DocumentsDirectory = DocumentsDirectory & Mid(frm.lstDrives.Items(i).Text, 1, 1)
+            ' Collects the first letter of each listed drive. "C:\" and "D:\" give "CD".
+            DriveLetters = DriveLetters & Mid(frm.lstDrives.Items(i).Text, 1, 1)
         Next
 
         'Save drive list
         tmpSection = "Drives"
         tmpKey = "Available"
-        INIWrite(tmpSection, tmpKey, DocumentsDirectory)
+        INIWrite(tmpSection, tmpKey, DriveLetters)
 
         'Save filters
         tmpSection = "Filter"
@@ -526,10 +526,10 @@ Error_Handler:
         End If
 
         'Get filtering state
-        tmpKey = "General"
-        tmpSection = "Filter Enabled"
+        tmpSection = "General"
+        tmpKey = "Filter Enabled"
         tmpDefault = "False"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         If (tmpData = "True") Then
             frm.chkFilter.Checked = True
         Else
@@ -537,10 +537,10 @@ Error_Handler:
         End If
 
         'Get context menu
-        tmpKey = "General"
-        tmpSection = "ContextMenu"
+        tmpSection = "General"
+        tmpKey = "ContextMenu"
         tmpDefault = "True"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         If (tmpData = "True") Then
             frm.ContextMenuMenuItem.Checked = True
         Else
@@ -548,10 +548,10 @@ Error_Handler:
         End If
 
         'Get auto start
-        tmpKey = "General"
-        tmpSection = "AutoStart"
+        tmpSection = "General"
+        tmpKey = "AutoStart"
         tmpDefault = "True"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         If (tmpData = "True") Then
             frm.ActivateOnStartMenuItem.Checked = True
         Else
@@ -559,10 +559,10 @@ Error_Handler:
         End If
 
         'Get splash screen
-        tmpKey = "General"
-        tmpSection = "Splash Enabled"
+        tmpSection = "General"
+        tmpKey = "Splash Enabled"
         tmpDefault = "True"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         If (tmpData = "True") Then
             frm.SplashScreenMenuItem.Checked = True
         Else
@@ -570,10 +570,10 @@ Error_Handler:
         End If
 
         'Get advanced debug options
-        tmpKey = "General"
-        tmpSection = "DebugMode"
+        tmpSection = "General"
+        tmpKey = "DebugMode"
         tmpDefault = "True"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         If (tmpData = "True") Then
             frm.ShowAdvancedMenuItem.Checked = True
         Else
@@ -581,19 +581,19 @@ Error_Handler:
         End If
 
         'Get drives
-        tmpKey = "Drives"
-        tmpSection = "Available"
+        tmpSection = "Drives"
+        tmpKey = "Available"
         tmpDefault = ""
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
 
         ' Each saved letter is matched to the list item at the same index. The list must
         ' therefore hold the drives in the saved order and at least as many items, or the
         ' index error ends loading at the handler.
         For i = 0 To (Len(tmpData) - 1)
-            tmpKey = "Drives"
-            tmpSection = Mid(tmpData, (i + 1), 1) & ":\"
+            tmpSection = "Drives"
+            tmpKey = Mid(tmpData, (i + 1), 1) & ":\"
             tmpDefault = "On"
-            tmpI = INIRead(tmpKey, tmpSection, tmpDefault)
+            tmpI = INIRead(tmpSection, tmpKey, tmpDefault)
             If (tmpI = "On") Then
                 frm.lstDrives.Items(i).Checked = True
             Else
@@ -603,28 +603,28 @@ Error_Handler:
 
         'Get filters
         frm.lstExt.Items.Clear()
-        tmpKey = "Filter"
-        tmpSection = "Count"
+        tmpSection = "Filter"
+        tmpKey = "Count"
         tmpDefault = "0"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
 
         ' A missing or non-numeric Count gives Val = 0 and no filters. Blank entries are
         ' skipped.
         For i = 1 To Val(tmpData)
-            tmpKey = "Filter"
-            tmpSection = CStr(i)
+            tmpSection = "Filter"
+            tmpKey = CStr(i)
             tmpDefault = ""
-            tmpI = INIRead(tmpKey, tmpSection, tmpDefault)
+            tmpI = INIRead(tmpSection, tmpKey, tmpDefault)
             If (tmpI <> "") Then
                 frm.lstExt.Items.Add(tmpI)
             End If
         Next
 
         'Get security mode
-        tmpKey = "Security"
-        tmpSection = "Level"
+        tmpSection = "Security"
+        tmpKey = "Level"
         tmpDefault = "Quick"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         ' Any stored value other than "Quick", including a corrupted one, selects the
         ' multi-pass mode.
         If (tmpData = "Quick") Then
@@ -635,10 +635,10 @@ Error_Handler:
             frm.optSecurity1.Checked = True
         End If
 
-        tmpKey = "Security"
-        tmpSection = "Passes"
+        tmpSection = "Security"
+        tmpKey = "Passes"
         tmpDefault = "1"
-        tmpData = INIRead(tmpKey, tmpSection, tmpDefault)
+        tmpData = INIRead(tmpSection, tmpKey, tmpDefault)
         ' A value outside the control's Minimum..Maximum raises an error. Control then jumps
         ' to the handler, and SetUpUI is skipped.
         frm.NSAUpDown.Value = Val(tmpData)
@@ -688,12 +688,12 @@ Error_Handler:
     End Function
 
     Public Function INIReadOLD(ByRef Section As String, ByRef Key As String, Optional ByRef sDefault As String = "") As String
-        Dim DocumentsDirectory, sFile As String
+        Dim AppDirectory, sFile As String
         Dim BufLen, RetVal As Int16
         Dim ReturnString As String
 
-        DocumentsDirectory = My.Application.Info.DirectoryPath
-        sFile = QualifyPath(DocumentsDirectory) & My.Application.Info.ProductName & ".INI"
+        AppDirectory = My.Application.Info.DirectoryPath
+        sFile = QualifyPath(AppDirectory) & My.Application.Info.ProductName & ".INI"
 
         BufLen = 1024
         ReturnString = New String(Chr(0), BufLen)
@@ -710,12 +710,12 @@ Error_Handler:
     End Function
 
     Public Function INIWriteOLD(ByRef Section As String, ByRef Key As String, ByRef Data As String) As Boolean
-        Dim DocumentsDirectory, sFile As String
+        Dim AppDirectory, sFile As String
 
         INIWriteOLD = False
 
-        DocumentsDirectory = My.Application.Info.DirectoryPath
-        sFile = QualifyPath(DocumentsDirectory) & My.Application.Info.ProductName & ".INI"
+        AppDirectory = My.Application.Info.DirectoryPath
+        sFile = QualifyPath(AppDirectory) & My.Application.Info.ProductName & ".INI"
 
         WritePrivateProfileString(Section, Key, Data, sFile)
         INIWriteOLD = True
