@@ -122,8 +122,7 @@ Partial Friend Class ShredderFrm
 	
 	
 	Private Sub txtExtension_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtExtension.KeyUp
-		Dim KeyCode As Short = eventArgs.KeyCode
-		If KeyCode = 13 Then ' Return
+		If eventArgs.KeyCode = Keys.Return Then
 			cmdAdd_Click(cmdAdd, New System.EventArgs())
 		End If
 	End Sub
@@ -178,9 +177,7 @@ Partial Friend Class ShredderFrm
 	End Sub
 	
 	Private Sub lstExt_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles lstExt.KeyDown
-		Dim keyCode As Short = eventArgs.KeyCode
-		
-		If keyCode = 46 Then ' Delete
+		If eventArgs.KeyCode = Keys.Delete Then
 			cmdDel_Click(cmdDel, New System.EventArgs())
 		End If
 	End Sub
@@ -214,10 +211,8 @@ Partial Friend Class ShredderFrm
     End Sub
 
     Private Sub ShredderFrm_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
-        Dim KeyCode As Short = eventArgs.KeyCode
-
         ' KeyPreview is set on the form, so F1 opens help from any focused control.
-        If KeyCode = 112 Then ' Help
+        If eventArgs.KeyCode = Keys.F1 Then
             HelpTopicsMenuItem_Click(HelpTopicsMenuItem, New System.EventArgs())
         End If
     End Sub
@@ -330,11 +325,11 @@ Partial Friend Class ShredderFrm
         End If
 
         oRandom = System.Security.Cryptography.RandomNumberGenerator.Create()
-        ' BufferR is filled with random bytes once per run. BufferF must hold at least 1024 * 32 =
-        ' 32768 bytes, all set to 255.
+        ' BufferR is filled with random bytes once per run, and all BufferSize bytes of BufferF are
+        ' set to 255.
         oRandom.GetBytes(BufferR)
 
-        For Ordinal = 0 To 1024 * 32 - 1
+        For Ordinal = 0 To BufferSize - 1
             BufferF(Ordinal) = 255
         Next Ordinal
 
@@ -784,7 +779,7 @@ ErrH:
         regRun = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run\", True)
         ' The Run entry assumes the executable is named after the product and sits in the
         ' application folder.
-        sCmdLine = QualifyPath(My.Application.Info.DirectoryPath.ToString) & My.Application.Info.ProductName & ".Exe"
+        sCmdLine = QualifyPath(My.Application.Info.DirectoryPath) & My.Application.Info.ProductName & ".Exe"
         sKey = regRun.GetValue(My.Application.Info.ProductName)
 
         If ActivateOnStartMenuItem.Checked = False Then
@@ -809,7 +804,7 @@ ErrH:
     End Sub
 
     Private Sub cmdAdd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAdd.Click
-        Dim Ln As Boolean
+        Dim bExists As Boolean
         Dim i As Short
         Dim newExt As String
 
@@ -822,16 +817,16 @@ ErrH:
         If Mid(newExt, 1, 1) = "." Then newExt = Mid(newExt, 2)
 
         ' Check to see if this extension is already in the list.
-        Ln = False
+        bExists = False
         For i = 0 To lstExt.Items.Count - 1
             If lstExt.Items.Item(i).ToString = UCase(newExt) Then
-                Ln = True
+                bExists = True
                 Exit For
             End If
         Next
 
         ' If not - add it.
-        If Not Ln Then
+        If Not bExists Then
             lstExt.Items.Add(UCase(newExt))
             ForceScan = True
         End If

@@ -28,7 +28,7 @@ Friend Class SplashFrm
 	
 	Private Sub SplashFrm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		'UPGRADE_WARNING: App property App.Copyright has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
-		lblCopyright.Text = My.Application.Info.Copyright.ToString
+		lblCopyright.Text = My.Application.Info.Copyright
 
 		lblVersion.Text = "Version " & My.Application.Info.Version.Major.ToString & "." & My.Application.Info.Version.Minor.ToString
 		
