@@ -34,7 +34,7 @@ Friend Class ShredFreeFrm
         On Error GoTo 0
     End Sub
 
-    Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click, CancelButton_Renamed.Click
+    Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
         CancelFlg = True
         CancelButton_Renamed.Enabled = False
     End Sub
@@ -64,7 +64,7 @@ Friend Class ShredFreeFrm
         Dim FreeSpace As Long
         Dim Iter As Short
         Dim NumFiles As Integer
-        Dim FreeSpace2 As Integer
+        Dim TempFileSize As Integer
         Dim ShredAmt As Integer
         Dim FileName As String
         Dim FileNo As Short
@@ -133,14 +133,14 @@ Friend Class ShredFreeFrm
             NumFiles = NumFiles + 1
             ' Each temp file holds at most 16 MiB, written in 128 KiB blocks, so a full file takes
             ' 128 passes of the inner loop.
-            FreeSpace2 = 16777216
+            TempFileSize = 16777216
             ShredAmt = 131072
 
 
             ' Near the end of free space both sizes shrink, so a last file below 128 KiB is
             ' written in a single block.
-            If (FreeSpace < FreeSpace2) Then FreeSpace2 = FreeSpace
-            If (FreeSpace2 < ShredAmt) Then ShredAmt = FreeSpace2
+            If (FreeSpace < TempFileSize) Then TempFileSize = FreeSpace
+            If (TempFileSize < ShredAmt) Then ShredAmt = TempFileSize
             ' Cancel is checked before the next file is opened, but after NumFiles has already
             ' been counted.
             If CancelFlg Then Exit Do
@@ -151,7 +151,7 @@ Friend Class ShredFreeFrm
             FileNo = FreeFile()
             FileOpen(FileNo, FileName, OpenMode.Output)
 
-            For Iter = 1 To CShort(FreeSpace2 \ ShredAmt)
+            For Iter = 1 To CShort(TempFileSize \ ShredAmt)
                 ' LTotalSpace minus FreeSpace is what earlier files already hold. With 100 MiB at
                 ' start, 60 MiB now free and Iter = 2 of 128 KiB, this is (40 MiB + 256 KiB) / 100
                 ' MiB, about 40%.
@@ -165,7 +165,7 @@ Friend Class ShredFreeFrm
             Next Iter
             ' A remainder only occurs on a final partial file. Free space is read again and the
             ' rest is written whole.
-            If FreeSpace2 Mod ShredAmt <> 0 Then
+            If TempFileSize Mod ShredAmt <> 0 Then
                 FreeSpace = CLng(GetDiskBytesAvailable(Drive))
                 If FreeSpace > 0 Then WriteLine(FileNo, New String(vbNullChar, CInt(FreeSpace)))
             End If
