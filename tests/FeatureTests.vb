@@ -1,6 +1,6 @@
 Imports Incinerator
 
-Public Class JobTests
+Public Class FeatureTests
     Private Shared Sub WatchTick(ByVal frm As ShredderFrm, ByVal sBin As String)
         ' The bin's watcher reports a change; the next watch tick scans and destroys.
         Raise(frm, "OnFolderChanged", New FileSystemEventArgs(WatcherChangeTypes.Changed, sBin, "INFO2"))
