@@ -79,9 +79,6 @@ error_handler:
         Dim recordsLeft As Long
         Dim bytesRemaining As Integer
         Dim percentDone, percentStep As Short
-        Dim d, x As Single
-
-        d = GetTickCount()
 
         If Not QuietFlg Then
             Dim pTrunc As Integer
@@ -221,8 +218,6 @@ DeleteFileError:
             RefreshShell(GetPathFromName(fName))
             frm.ForceShutdown()
         End If
-
-        x = GetTickCount()
     End Sub
 
     Public Sub DeleteFile(ByRef fName As String)

@@ -222,7 +222,6 @@ Partial Friend Class ShredderFrm
 
         bRCBinMsgFired = False
 
-        Dim ln As Integer
         Dim sCmdLine As String
         Dim TDrive As System.IO.DriveInfo
         Dim LI As System.Windows.Forms.ListViewItem
@@ -312,7 +311,6 @@ Partial Friend Class ShredderFrm
 
         wId = WindowsIdentity.GetCurrent()
 
-        ln = CInt(wId.IsSystem)
         sUser = wId.Name
         sSID = wId.User.Value
         labSID.Text = sSID
