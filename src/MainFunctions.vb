@@ -77,22 +77,9 @@ error_handler:
         Dim fLen As Long
         Dim fs As System.IO.FileStream
         Dim recordsLeft As Long
-        Dim bytesRemaining As Integer
         Dim percentDone, percentStep As Short
 
         If Not QuietFlg Then
-            Dim pTrunc As Integer
-            Dim fTrunc As String
-
-            fTrunc = fName
-
-            pTrunc = fName.LastIndexOf("\")
-            If pTrunc >= 0 Then
-                ' Mid is 1-based, so pTrunc + 2 starts just past the backslash. For
-                ' "C:\a\b.txt", pTrunc is 4 and the result is "b.txt".
-                fTrunc = Mid(fName, (pTrunc + 2))
-            End If
-
             frm.StatInfoPanel.Text = "Shredding: " + fName
             frm.StatPanelProgress.Visible = True
             frm.StatPanelProgress.Value = 0
@@ -131,7 +118,6 @@ error_handler:
             ' fLen = 70000 that is 3 blocks (98304 bytes) with a 4464-byte tail. An exact
             ' multiple such as 65536 still gets a third block, so the file grows to the next
             ' multiple of BufferSize.
-            bytesRemaining = CInt((fLen Mod BufferSize))
 
             If frm.optSecurity1.Checked Then
                 For j As Int16 = 1 To Convert.ToInt16(frm.NSAUpDown.Value)
